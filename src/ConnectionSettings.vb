@@ -1,0 +1,5 @@
+''' <summary>
+''' Empty module; it declares no settings, members or behaviour.
+''' </summary>
+Module ConnectionSettings
+End Module
