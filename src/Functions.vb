@@ -9,7 +9,7 @@ Module Functions
     ''' Any failure is swallowed so logging can never break the caller. icon is an index into the
     ''' log list's image list; callers here pass 0 for success and 1 for error.
     ''' </summary>
-    Public Sub LogMessage(Message As String, icon As Integer)
+    Public Sub LogMessage(Message As String, Optional icon As Integer = 0)
         Try
             With Main.LogList.Items.Add(DateTime.Now.ToString("MM/dd/yyyy HH:mm:ss"))
                 .SubItems.Add(Message)
@@ -498,5 +498,21 @@ Module Functions
             SendRCONCommand(Main.ServerList.SelectedItems(0).SubItems.Item(1).Text, CInt(Main.ServerList.SelectedItems(0).SubItems.Item(2).Text), Main.ServerList.SelectedItems(0).SubItems.Item(6).Text, valuePart)
         End If
     End Sub
+
+    ''' <summary>
+    ''' Returns the value after the first "=" of the Key line in [Section], or "" when there is
+    ''' none.
+    ''' </summary>
+    Public Function ReadINI(File As String, Section As String, Key As String) As String
+        Dim CurrentSection As String = ""
+        For Each Line As String In System.IO.File.ReadAllLines(File)
+            If Line.Trim().StartsWith("[") Then
+                CurrentSection = Line.Trim().Trim("["c, "]"c)
+            ElseIf CurrentSection = Section AndAlso Line.Contains("=") AndAlso Line.Split("="c)(0) = Key Then
+                Return Line.Substring(Line.IndexOf("=") + 1)
+            End If
+        Next
+        Return ""
+    End Function
 
 End Module

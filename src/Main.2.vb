@@ -6,11 +6,11 @@ Imports CSDSRAT.Functions
 Partial Public Class Main
     Inherits System.Windows.Forms.Form
 
-    Dim MyAppName As String = "Counter-Strike Dedicated Server Remote Admin Tool"
-    Dim MyAppVersion As String = "2.0"
+    Friend MyAppName As String = "Counter-Strike Dedicated Server Remote Admin Tool"
+    Friend MyAppVersion As String = "2.0"
     Dim ServerListDataUpdater As New System.Windows.Forms.Timer
     Dim BroadCastTimer As New System.Windows.Forms.Timer
-    Dim TimerList As New List(Of System.Windows.Forms.Timer)
+    Friend TimerList As New List(Of System.Windows.Forms.Timer)
     Dim DefaultMapList As New List(Of String) From {"de_dust2", "cs_office", "de_anubis", "de_ancient", "de_inferno", "cs_italy", "de_mirage", "de_nuke", "de_overpass", "de_vertigo", "de_thera", "de_mills", "de_memento", "de_assembly", "ar_pool_day", "ar_baggage"}
     Dim ChatLog As New List(Of String)
 
@@ -31,6 +31,7 @@ Partial Public Class Main
         LogMessage("GeoLite2-Country database found!")
         Me.Text = MyAppName & " v" & MyAppVersion
         Me.Main_NotifyIcon.Text = "CSDSRAT v" & MyAppVersion
+        Me.Main_NotifyIcon.Visible = True
         Me.AppVersion.Text = " v" & MyAppVersion
 
         Me.FriendlyFire.SelectedIndex = 0
@@ -468,48 +469,48 @@ Partial Public Class Main
         Servers.Show()
     End Sub
 
-    Private Sub JoinServerToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub JoinServerToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles JoinServerToolStripMenuItem.Click
         JoinServer.PerformClick()
     End Sub
 
 
-    Private Sub ConnectionStringToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ConnectionStringToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ConnectionStringToolStripMenuItem.Click
         If ServerList.SelectedItems.Count > 0 Then
             Clipboard.SetText("connect " & ServerList.SelectedItems.Item(0).SubItems(1).Text() & ":" & ServerList.SelectedItems.Item(0).SubItems(2).Text())
         End If
     End Sub
 
-    Private Sub IPToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub IPToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles IPToolStripMenuItem.Click
         If ServerList.SelectedItems.Count > 0 Then
             Clipboard.SetText(ServerList.SelectedItems.Item(0).SubItems(1).Text())
         End If
     End Sub
 
-    Private Sub PortToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub PortToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PortToolStripMenuItem.Click
         If ServerList.SelectedItems.Count > 0 Then
             Clipboard.SetText(ServerList.SelectedItems.Item(0).SubItems(2).Text())
         End If
     End Sub
 
-    Private Sub IPPortToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub IPPortToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles IPPortToolStripMenuItem.Click
         If ServerList.SelectedItems.Count > 0 Then
             Clipboard.SetText(ServerList.SelectedItems.Item(0).SubItems(1).Text() & ":" & ServerList.SelectedItems.Item(0).SubItems(2).Text())
         End If
     End Sub
 
-    Private Sub RconPasswordToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub RconPasswordToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RconPasswordToolStripMenuItem.Click
         If ServerList.SelectedItems.Count > 0 Then
             Clipboard.SetText(ServerList.SelectedItems.Item(0).SubItems(6).Text())
         End If
     End Sub
 
-    Private Sub MapNameToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub MapNameToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MapNameToolStripMenuItem.Click
         If ServerList.SelectedItems.Count > 0 Then
             Clipboard.SetText(ServerList.SelectedItems.Item(0).SubItems(3).Text())
         End If
     End Sub
 
-    Private Sub MapCycleToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub MapCycleToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MapCycleToolStripMenuItem.Click
         If ServerList.SelectedItems.Count > 0 Then
             ' The dialog is modal and receives the selected server's IP, port and RCON password.
             Dim WS As New WorkShopMaps
@@ -524,7 +525,7 @@ Partial Public Class Main
         LogList.Items.Clear()
     End Sub
 
-    Private Sub KickPlayerByNameToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub KickPlayerByNameToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles KickPlayerByNameToolStripMenuItem.Click
 
         If ServerList.SelectedItems.Count > 0 Then
             If PlayerList.SelectedItems.Count > 0 Then
@@ -536,7 +537,7 @@ Partial Public Class Main
         End If
     End Sub
 
-    Private Sub KickPlayerByIDToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub KickPlayerByIDToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles KickPlayerByIDToolStripMenuItem.Click
 
         If ServerList.SelectedItems.Count > 0 Then
             If PlayerList.SelectedItems.Count > 0 Then
@@ -546,7 +547,7 @@ Partial Public Class Main
         End If
     End Sub
 
-    Private Sub KickPlayerVoteKickToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub KickPlayerVoteKickToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles KickPlayerVoteKickToolStripMenuItem.Click
 
         If ServerList.SelectedItems.Count > 0 Then
             If PlayerList.SelectedItems.Count > 0 Then
@@ -556,7 +557,7 @@ Partial Public Class Main
         End If
     End Sub
 
-    Private Sub MutePlayer_Click(sender As Object, e As EventArgs)
+    Private Sub MutePlayer_Click(sender As Object, e As EventArgs) Handles MutePlayer.Click
 
         If ServerList.SelectedItems.Count > 0 Then
             If PlayerList.SelectedItems.Count > 0 Then
@@ -566,7 +567,7 @@ Partial Public Class Main
         End If
     End Sub
 
-    Private Sub UnmutePlayer_Click(sender As Object, e As EventArgs)
+    Private Sub UnmutePlayer_Click(sender As Object, e As EventArgs) Handles UnmutePlayer.Click
 
         If ServerList.SelectedItems.Count > 0 Then
             If PlayerList.SelectedItems.Count > 0 Then
@@ -576,7 +577,7 @@ Partial Public Class Main
         End If
     End Sub
 
-    Private Sub BanPlayer1Hour_Click(sender As Object, e As EventArgs)
+    Private Sub BanPlayer1Hour_Click(sender As Object, e As EventArgs) Handles BanPlayer1Hour.Click
 
         If ServerList.SelectedItems.Count > 0 Then
             If PlayerList.SelectedItems.Count > 0 Then
@@ -588,7 +589,7 @@ Partial Public Class Main
         End If
     End Sub
 
-    Private Sub BanPlayerPermanent_Click(sender As Object, e As EventArgs)
+    Private Sub BanPlayerPermanent_Click(sender As Object, e As EventArgs) Handles BanPlayerPermanent.Click
 
         If ServerList.SelectedItems.Count > 0 Then
             If PlayerList.SelectedItems.Count > 0 Then
@@ -624,5 +625,194 @@ Partial Public Class Main
         SendBroadcastMessageNow.PerformClick()
     End Sub
 
+    Private Sub BackgroundWorker1_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
+        ' Runs off the UI thread: the queries touch no control, and each row is written back
+        ' through Invoke.
+        For Each Row As ListViewItem In ServerList.Items.Cast(Of ListViewItem).ToArray()
+            If BackgroundWorker1.CancellationPending Then
+                e.Cancel = True
+                Exit For
+            End If
+            Dim Watch As Stopwatch = Stopwatch.StartNew()
+            Try
+                Dim Info() As String = RCON.ServerInfo(Row.SubItems(1).Text, CInt(Row.SubItems(2).Text))
+                Dim Ping As String = Watch.ElapsedMilliseconds & " ms"
+                Me.Invoke(New MethodInvoker(Sub()
+                                                Row.Text = Info(0)
+                                                Row.SubItems(3).Text = Info(1)
+                                                Row.SubItems(4).Text = Info(2)
+                                                Row.SubItems(5).Text = Ping
+                                            End Sub))
+            Catch ex As Exception
+                Me.Invoke(New MethodInvoker(Sub() Row.Text = "Error: " & ex.Message))
+            End Try
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Fills maplist from the chosen source. Each entry keeps the name shown and the map or
+    ''' workshop ID that Change level sends.
+    ''' </summary>
+    Private Sub UpdateMaps()
+        maplist.Items.Clear()
+        maplist.DisplayMember = "Value"
+        If MapListSource.Text = "Default" Then
+            For Each Map As String In DefaultMapList
+                maplist.Items.Add(New KeyValuePair(Of String, String)(Map, Map))
+            Next
+        ElseIf ServerList.SelectedItems.Count > 0 Then
+            Dim IP As String = ServerList.SelectedItems(0).SubItems(1).Text
+            Dim Port As String = ServerList.SelectedItems(0).SubItems(2).Text
+            If MapListSource.Text = "Workshop" Then
+                Try
+                    For Each Map As XElement In XDocument.Load(Application.StartupPath & "\Servers.xml").<Servers>.<Server>.Where(Function(S) S.<IP>.Value = IP AndAlso S.<Port>.Value = Port).<WSMaps>.<Map>
+                        maplist.Items.Add(New KeyValuePair(Of String, String)(Map.<ID>.Value, Map.<Name>.Value))
+                    Next
+                Catch ex As Exception
+                    LogMessage("Error loading workshop maps from Servers.xml", 1)
+                End Try
+            ElseIf MapListSource.Text = "Map group" Then
+                ' The reply names the map group on its first line, then one map a line.
+                RCON.SendRCONCommand(IP, CInt(Port), ServerList.SelectedItems(0).SubItems(6).Text, "print_mapgroup_sv")
+                For Each Map As String In RCON.LastResponse.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Skip(1)
+                    If Map.Trim() <> "" Then maplist.Items.Add(New KeyValuePair(Of String, String)(Map.Trim(), Map.Trim()))
+                Next
+            End If
+        End If
+        If maplist.Items.Count > 0 Then maplist.SelectedIndex = 0
+    End Sub
+
+    Private Sub MapListSource_SelectedIndexChanged(sender As Object, e As EventArgs) Handles MapListSource.SelectedIndexChanged
+        UpdateMaps()
+    End Sub
+
+    Private Sub ChangeLevelNow_Click(sender As Object, e As EventArgs) Handles ChangeLevelNow.Click
+        If ServerList.SelectedItems.Count > 0 AndAlso maplist.SelectedItem IsNot Nothing Then
+            Dim Map As KeyValuePair(Of String, String) = maplist.SelectedItem
+            RCON.SendRCONCommand(ServerList.SelectedItems(0).SubItems(1).Text(), CInt(ServerList.SelectedItems(0).SubItems(2).Text()), ServerList.SelectedItems(0).SubItems(6).Text, If(MapListSource.Text = "Workshop", "host_workshop_map ", "changelevel ") & Map.Key)
+            If BackgroundWorker1.IsBusy <> True Then
+                BackgroundWorker1.RunWorkerAsync()
+            End If
+        End If
+    End Sub
+
+    Private Sub AddScheduleTaskButton_Click(sender As Object, e As EventArgs) Handles AddScheduleTaskButton.Click
+        Dim DefaultHost As String = ""
+        Dim DefaultPassword As String = ""
+        If ServerList.SelectedItems.Count > 0 Then
+            DefaultHost = ServerList.SelectedItems(0).SubItems(1).Text & ":" & ServerList.SelectedItems(0).SubItems(2).Text
+            DefaultPassword = ServerList.SelectedItems(0).SubItems(6).Text
+        End If
+
+        ' An empty answer cancels.
+        Dim TaskTime As String = InputBox("Input the time to run the task every day (HH:mm):", "Add a new task", DateTime.Now.ToString("HH:mm"))
+        If TaskTime = "" Then Exit Sub
+        Dim TaskCommand As String = InputBox("Input the command to send:", "Add a new task", "")
+        If TaskCommand = "" Then Exit Sub
+        Dim TaskHost As String = InputBox("Input the server host (ip:port):", "Add a new task", DefaultHost)
+        If TaskHost = "" Then Exit Sub
+        Dim TaskPassword As String = InputBox("Input the RCON password:", "Add a new task", DefaultPassword)
+        If TaskPassword = "" Then Exit Sub
+
+        Try
+            Dim ScheduleFile As XDocument = XDocument.Load(Application.StartupPath & "\Schedule.xml")
+            ScheduleFile.Root.Add(<Task>
+                                      <Trigger>Day</Trigger>
+                                      <Time><%= TaskTime %></Time>
+                                      <Command><%= TaskCommand %></Command>
+                                      <Status>Enabled</Status>
+                                      <Host><%= TaskHost %></Host>
+                                      <Password><%= TaskPassword %></Password>
+                                  </Task>)
+            ScheduleFile.Save(Application.StartupPath & "\Schedule.xml")
+        Catch ex As Exception
+            MsgBox("Couldn't write data to the scheduled tasks file." & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Error")
+        End Try
+        LoadScheduleTasksFromFile()
+    End Sub
+
+    Private Sub DeleteScheduleTaskButton_Click(sender As Object, e As EventArgs) Handles DeleteScheduleTaskButton.Click
+        If ScheduledTasksList.SelectedItems.Count > 0 Then
+            If MessageBox.Show("Delete the selected task?", "Warning", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = DialogResult.Yes Then
+                Try
+                    ' The list shows the tasks in file order.
+                    Dim ScheduleFile As XDocument = XDocument.Load(Application.StartupPath & "\Schedule.xml")
+                    ScheduleFile.<Tasks>.<Task>(ScheduledTasksList.SelectedIndices(0)).Remove()
+                    ScheduleFile.Save(Application.StartupPath & "\Schedule.xml")
+                Catch ex As Exception
+                    MsgBox("Couldn't write data to the scheduled tasks file." & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Error")
+                End Try
+                LoadScheduleTasksFromFile()
+            End If
+        End If
+    End Sub
+
+    Private Sub StartStopScheduledTasks_Click(sender As Object, e As EventArgs) Handles StartStopScheduledTasks.Click
+        If StartStopScheduledTasks.Text = "&Start task(s)" Then
+            StartStopScheduledTasks.Text = "&Stop task(s)"
+            StartStopScheduledTasks.Image = ScheduledTasksIcons.Images.Item(3)
+            ScheduledTasksList.Enabled = False
+            AddScheduleTaskButton.Enabled = False
+            DeleteScheduleTaskButton.Enabled = False
+            Try
+                For Each ScheduledTask As XElement In XDocument.Load(Application.StartupPath & "\Schedule.xml").<Tasks>.<Task>
+                    If ScheduledTask.<Status>.Value = "Enabled" Then
+                        ' The first tick comes at the task's time, within its minute; each later
+                        ' tick a day after.
+                        Dim Due As DateTime = DateTime.Today.Add(TimeSpan.Parse(ScheduledTask.<Time>.Value))
+                        If Due.AddMinutes(1) <= DateTime.Now Then Due = Due.AddDays(1)
+                        Dim TaskTimer As New System.Windows.Forms.Timer With {.Tag = ScheduledTask, .Interval = CInt(Math.Max(1, (Due - DateTime.Now).TotalMilliseconds))}
+                        AddHandler TaskTimer.Tick, AddressOf RunScheduledTask
+                        TimerList.Add(TaskTimer)
+                        TaskTimer.Start()
+                    End If
+                Next
+                LogMessage("Scheduled tasks started.")
+            Catch ex As Exception
+                LogMessage("Error starting scheduled tasks: " & ex.Message, 1)
+            End Try
+        Else
+            StartStopScheduledTasks.Text = "&Start task(s)"
+            StartStopScheduledTasks.Image = ScheduledTasksIcons.Images.Item(2)
+            ScheduledTasksList.Enabled = True
+            AddScheduleTaskButton.Enabled = True
+            DeleteScheduleTaskButton.Enabled = True
+            For Each TaskTimer As System.Windows.Forms.Timer In TimerList
+                TaskTimer.Stop()
+                TaskTimer.Dispose()
+            Next
+            TimerList.Clear()
+            LogMessage("Scheduled tasks stopped.")
+        End If
+    End Sub
+
+    Private Sub RunScheduledTask(sender As Object, e As EventArgs)
+        Dim TaskTimer As System.Windows.Forms.Timer = sender
+        Dim ScheduledTask As XElement = TaskTimer.Tag
+        TaskTimer.Interval = CInt(TimeSpan.FromDays(1).TotalMilliseconds)
+        Dim Host() As String = ScheduledTask.<Host>.Value.Split(":"c)
+        RCON.SendRCONCommand(Host(0), CInt(Host(1)), ScheduledTask.<Password>.Value, ScheduledTask.<Command>.Value)
+        LogMessage("Scheduled task """ & ScheduledTask.<Command>.Value & """ sent to " & ScheduledTask.<Host>.Value)
+    End Sub
+
+    Private Sub MetamodSettingsToolStrip_Click(sender As Object, e As EventArgs) Handles MetamodSettingsToolStrip.Click
+        Try
+            System.Diagnostics.Process.Start(Application.StartupPath & "\Metamod.ini")
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub CounterStrikeSharpSettingsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CounterStrikeSharpSettingsToolStripMenuItem.Click
+        Try
+            System.Diagnostics.Process.Start(Application.StartupPath & "\CStrikeSharp.ini")
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub Main_NotifyIcon_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles Main_NotifyIcon.MouseDoubleClick
+        Me.Show()
+        Me.WindowState = FormWindowState.Normal
+        Me.Activate()
+    End Sub
 
 End Class
