@@ -622,7 +622,7 @@ Partial Public Class Main
     Private Sub BroadCastTimerTick()
         ' This reuses the manual send handler, so the same rules apply. Nothing is sent when no
         ' server is selected or the text is empty.
-        SendBroadcastMessageNow.PerformClick()
+        SendBroadcastMessageNow_Click(SendBroadcastMessageNow, EventArgs.Empty)
     End Sub
 
     Private Sub BackgroundWorker1_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
@@ -705,7 +705,7 @@ Partial Public Class Main
         End If
 
         ' An empty answer cancels.
-        Dim TaskTime As String = InputBox("Input the time to run the task every day (HH:mm):", "Add a new task", DateTime.Now.ToString("HH:mm"))
+        Dim TaskTime As String = InputBox("Input the time of the task (HH:mm):", "Add a new task", DateTime.Now.ToString("HH:mm"))
         If TaskTime = "" Then Exit Sub
         Dim TaskCommand As String = InputBox("Input the command to send:", "Add a new task", "")
         If TaskCommand = "" Then Exit Sub
@@ -795,16 +795,10 @@ Partial Public Class Main
         LogMessage("Scheduled task """ & ScheduledTask.<Command>.Value & """ sent to " & ScheduledTask.<Host>.Value)
     End Sub
 
-    Private Sub MetamodSettingsToolStrip_Click(sender As Object, e As EventArgs) Handles MetamodSettingsToolStrip.Click
+    Private Sub INISettings_Click(sender As Object, e As EventArgs) Handles MetamodSettingsToolStrip.Click, CounterStrikeSharpSettingsToolStripMenuItem.Click
+        ' The file opens in the system's default program; a failure is ignored.
         Try
-            System.Diagnostics.Process.Start(Application.StartupPath & "\Metamod.ini")
-        Catch ex As Exception
-        End Try
-    End Sub
-
-    Private Sub CounterStrikeSharpSettingsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CounterStrikeSharpSettingsToolStripMenuItem.Click
-        Try
-            System.Diagnostics.Process.Start(Application.StartupPath & "\CStrikeSharp.ini")
+            System.Diagnostics.Process.Start(Application.StartupPath & If(sender Is MetamodSettingsToolStrip, "\Metamod.ini", "\CStrikeSharp.ini"))
         Catch ex As Exception
         End Try
     End Sub

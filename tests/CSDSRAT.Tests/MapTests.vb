@@ -3,8 +3,9 @@ Public Class MapTests
     <Fact>
     Public Sub ReadINIFindsTheKeyOnlyInItsSection()
         Dim Ini As String = StartupFile("ReadINI-test.ini")
-        File.WriteAllLines(Ini, {"", "[Metamod]", "Meta List=meta list", "Plugin=meta load a=b", "[Other]", "Only Here=x"})
+        File.WriteAllLines(Ini, {"", "[Other]", "Meta List=other list", "Only Here=x", "[Metamod]", "Meta List=meta list", "Plugin=meta load a=b"})
         Assert.Equal("meta list", Global.CSDSRAT.Functions.ReadINI(Ini, "Metamod", "Meta List"))
+        Assert.Equal("other list", Global.CSDSRAT.Functions.ReadINI(Ini, "Other", "Meta List"))
         Assert.Equal("meta load a=b", Global.CSDSRAT.Functions.ReadINI(Ini, "Metamod", "Plugin"))
         Assert.Equal("", Global.CSDSRAT.Functions.ReadINI(Ini, "Metamod", "Only Here"))
         Assert.Equal("", Global.CSDSRAT.Functions.ReadINI(Ini, "Metamod", "Missing"))

@@ -112,6 +112,11 @@ Public Class ServerTests
                  Assert.True(StandIn.Received("Say " & Chr(2) & "First line"))
                  Assert.True(StandIn.Received("Say Second line"))
                  Assert.Equal(2, StandIn.Lines().Count(Function(Line) Line.StartsWith("RCON: Say ")))
+
+                 ' The timer sends it again, also while another tab is shown.
+                 Form.TabControl1.SelectedTab = Form.TabPage3
+                 GetType(Global.CSDSRAT.Main).GetMethod("BroadCastTimerTick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Form, Nothing)
+                 Assert.Equal(4, StandIn.Lines().Count(Function(Line) Line.StartsWith("RCON: Say ")))
              End Sub)
     End Sub
 
