@@ -626,9 +626,9 @@ Partial Public Class Main
     End Sub
 
     Private Sub BackgroundWorker1_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
-        ' Runs off the UI thread: the queries touch no control, and each row is written back
-        ' through Invoke.
-        For Each Row As ListViewItem In ServerList.Items.Cast(Of ListViewItem).ToArray()
+        ' Runs off the UI thread: the rows are read and written back through Invoke, and the
+        ' queries touch no control.
+        For Each Row As ListViewItem In CType(Me.Invoke(New Func(Of ListViewItem())(Function() ServerList.Items.Cast(Of ListViewItem).ToArray())), ListViewItem())
             If BackgroundWorker1.CancellationPending Then
                 e.Cancel = True
                 Exit For

@@ -15,8 +15,8 @@ Partial Public Class Main
     ''' </summary>
     Private Listener As System.Net.Sockets.TcpListener
     ''' <summary>
-    ''' A new Thread is a foreground thread by default. Unless IsBackground is set or the thread has
-    ''' ended, it keeps the process running after this form closes.
+    ''' Started as a background thread, so it never keeps the process running after this form
+    ''' closes.
     ''' </summary>
     Private clientThread As System.Threading.Thread
 
