@@ -96,11 +96,12 @@ Module Functions
     Public Sub CreateCStrikeSharpINIFile()
         Try
             If Not IO.File.Exists(Application.StartupPath & "\CStrikeSharp.ini") Then
-                Dim SW As IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(Application.StartupPath & "\CStrikeSharp.ini", False)
-                SW.WriteLine("")
-                SW.WriteLine("[CStrikeSharp]")
-                SW.WriteLine("Reload Ads=css_advert_reload")
-                SW.Close()
+                Using SW As IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(Application.StartupPath & "\CStrikeSharp.ini", False)
+                    SW.WriteLine("")
+                    SW.WriteLine("[CStrikeSharp]")
+                    SW.WriteLine("Reload Ads=css_advert_reload")
+                    SW.Close()
+                End Using
             End If
         Catch ex As Exception
             MsgBox("Couldn't write a default CStrikeSharp.ini file. Check write rights for the folder or if you have enough free space." & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "I/O Error")
@@ -113,13 +114,14 @@ Module Functions
     Public Sub CreateMetaModINIFile()
         Try
             If Not IO.File.Exists(Application.StartupPath & "\Metamod.ini") Then
-                Dim SW As IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(Application.StartupPath & "\Metamod.ini", False)
-                SW.WriteLine("")
-                SW.WriteLine("[Metamod]")
-                SW.WriteLine("Meta List=meta list")
-                SW.WriteLine("Meta Version=meta version")
-                SW.WriteLine("Meta Clear=meta clear")
-                SW.Close()
+                Using SW As IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(Application.StartupPath & "\Metamod.ini", False)
+                    SW.WriteLine("")
+                    SW.WriteLine("[Metamod]")
+                    SW.WriteLine("Meta List=meta list")
+                    SW.WriteLine("Meta Version=meta version")
+                    SW.WriteLine("Meta Clear=meta clear")
+                    SW.Close()
+                End Using
             End If
         Catch ex As Exception
             MsgBox("Couldn't write a default Metamod.ini file. Check write rights for the folder or if you have enough free space." & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "I/O Error")
@@ -318,27 +320,28 @@ Module Functions
     Public Sub CreateServersFile()
         Try
             If Not IO.File.Exists(Application.StartupPath & "\Servers.xml") Then
-                Dim Writer As New XmlTextWriter(Application.StartupPath & "\Servers.xml", System.Text.Encoding.UTF8)
-                Writer.Formatting = Formatting.Indented
+                Using Writer As New XmlTextWriter(Application.StartupPath & "\Servers.xml", System.Text.Encoding.UTF8)
+                    Writer.Formatting = Formatting.Indented
 
-                Writer.WriteStartDocument()
-                Writer.WriteStartElement("Servers")
-                Writer.WriteStartElement("Server")
-                Writer.WriteElementString("Name", "Demo CS2 Server")
-                Writer.WriteElementString("IP", "123.321.123.321")
-                Writer.WriteElementString("Port", "27015")
-                Writer.WriteElementString("Password", "banana1983")
-                Writer.WriteStartElement("WSMaps")
-                Writer.WriteStartElement("Map")
-                Writer.WriteElementString("ID", "3077755321")
-                Writer.WriteElementString("Name", "aim_redline_bb")
-                Writer.WriteEndElement()
-                Writer.WriteEndElement()
-                Writer.WriteEndElement()
-                Writer.WriteEndElement()
-                Writer.WriteEndDocument()
-                Writer.Flush()
-                Writer.Close()
+                    Writer.WriteStartDocument()
+                    Writer.WriteStartElement("Servers")
+                    Writer.WriteStartElement("Server")
+                    Writer.WriteElementString("Name", "Demo CS2 Server")
+                    Writer.WriteElementString("IP", "123.321.123.321")
+                    Writer.WriteElementString("Port", "27015")
+                    Writer.WriteElementString("Password", "banana1983")
+                    Writer.WriteStartElement("WSMaps")
+                    Writer.WriteStartElement("Map")
+                    Writer.WriteElementString("ID", "3077755321")
+                    Writer.WriteElementString("Name", "aim_redline_bb")
+                    Writer.WriteEndElement()
+                    Writer.WriteEndElement()
+                    Writer.WriteEndElement()
+                    Writer.WriteEndElement()
+                    Writer.WriteEndDocument()
+                    Writer.Flush()
+                    Writer.Close()
+                End Using
             End If
         Catch ex As Exception
             MsgBox("Couldn't write a default server list file. Check write rights for the folder or if you have enough free space." & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "I/O Error")
@@ -395,9 +398,9 @@ Module Functions
         Try
             Dim wc As New WebClient
             wc.Headers("User-Agent") = "Mozilla/4.0 (Compatible; Windows NT 5.1; MSIE 6.0) (compatible; MSIE 6.0; Windows NT 5.1; .NET CLR 1.1.4322; .NET CLR 2.0.50727)"
-            Dim RemoteVersion = wc.DownloadString(RemoteVersionFile)
-            ' Both versions are compared as strings, character by character, not as numbers.
-            If RemoteVersion > Main.MyAppVersion Then
+            Dim RemoteVersion = wc.DownloadString(RemoteVersionFile).Trim()
+            ' Both versions are compared as version numbers, part by part.
+            If New Version(RemoteVersion) > New Version(Main.MyAppVersion) Then
                 Try 'try opening download page on github
                     Process.Start(GitHubPage)
                 Catch

@@ -26,6 +26,7 @@ Partial Public Class Main
         If Not System.IO.File.Exists(Application.StartupPath & "\GeoLite2-Country.mmdb") Then
             MsgBox("GeoLite2-Country.mmdb file not found!", MsgBoxStyle.Critical, "Error")
             Application.Exit()
+            Exit Sub
         End If
 
         LogMessage("GeoLite2-Country database found!")

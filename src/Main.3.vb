@@ -54,7 +54,7 @@ Partial Public Class Main
             Catch ex As Exception
                 ' On failure everything returns to the Enable state so the user can correct the
                 ' input and retry.
-                Listener.Stop()
+                If Listener IsNot Nothing Then Listener.Stop()
                 Listener = Nothing
                 clientThread = Nothing
                 ChatLocalPort.Enabled = True

@@ -10,18 +10,19 @@ Module Settings
             ' An existing file is never overwritten, so a corrupt one must be deleted before this
             ' call.
             If Not IO.File.Exists(Application.StartupPath & "\Settings.xml") Then
-                Dim xmlwriter As New XmlTextWriter(Application.StartupPath & "\Settings.xml", System.Text.Encoding.UTF8)
-                xmlwriter.Formatting = Formatting.Indented
-                xmlwriter.WriteStartDocument()
-                xmlwriter.WriteStartElement("Settings")
-                xmlwriter.WriteElementString("ServerQueryMode", "A2S")
-                xmlwriter.WriteElementString("AutoStartScheduledTasks", "False")
-                xmlwriter.WriteElementString("SteamWebAPIKey", "AAABBBCCCDDDEEEFFFGGG")
-                xmlwriter.WriteEndElement()
-                xmlwriter.WriteEndDocument()
-                xmlwriter.Flush()
-                ' Closing releases the file so the load that follows can open it.
-                xmlwriter.Close()
+                Using xmlwriter As New XmlTextWriter(Application.StartupPath & "\Settings.xml", System.Text.Encoding.UTF8)
+                    xmlwriter.Formatting = Formatting.Indented
+                    xmlwriter.WriteStartDocument()
+                    xmlwriter.WriteStartElement("Settings")
+                    xmlwriter.WriteElementString("ServerQueryMode", "A2S")
+                    xmlwriter.WriteElementString("AutoStartScheduledTasks", "False")
+                    xmlwriter.WriteElementString("SteamWebAPIKey", "AAABBBCCCDDDEEEFFFGGG")
+                    xmlwriter.WriteEndElement()
+                    xmlwriter.WriteEndDocument()
+                    xmlwriter.Flush()
+                    ' Closing releases the file so the load that follows can open it.
+                    xmlwriter.Close()
+                End Using
                 LogMessage("Created a new settings file", 0)
             End If
         Catch ex As Exception

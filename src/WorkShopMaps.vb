@@ -84,8 +84,8 @@ Public Class WorkShopMaps
             Dim obj As JObject = JObject.Parse(jstring)
 
             ' Each child costs one more API request, and the file is reloaded and saved once per
-            ' child. If a later child fails, the maps added before it stay in the file, the loop
-            ' stops, and the list is not refreshed.
+            ' child. If a later child fails, the maps added before it stay in the file and the loop
+            ' stops; the list is reloaded in every case.
             For Each item As JToken In obj("response")("publishedfiledetails")(0)("children")
 
                 Dim WSID As String = CStr(item("publishedfileid"))
@@ -115,11 +115,10 @@ Public Class WorkShopMaps
                 doc.Save(Application.StartupPath & "\Servers.xml")
 
             Next
-
-            LoadServerMaps()
         Catch ex As Exception
             MsgBox("Couldn't connect to Steam web API. Check API key!." & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Error")
         End Try
+        LoadServerMaps()
 
     End Sub
 

@@ -25,6 +25,48 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub UpdateCheckComparesVersionNumbers()
+        OnUI(Sub()
+                 MainForm()
+                 Dim Served As String = ""
+                 Dim Server As New Net.HttpListener()
+                 Server.Prefixes.Add("http://127.0.0.1:" & StandIn.FreePort() & "/")
+                 Server.Start()
+                 Dim Serve As New Threading.Thread(Sub()
+                                                       Try
+                                                           Do
+                                                               Dim Context As Net.HttpListenerContext = Server.GetContext()
+                                                               Dim Body() As Byte = Text.Encoding.ASCII.GetBytes(Served)
+                                                               Context.Response.OutputStream.Write(Body, 0, Body.Length)
+                                                               Context.Response.Close()
+                                                           Loop
+                                                       Catch
+                                                       End Try
+                                                   End Sub) With {.IsBackground = True}
+                 Serve.Start()
+                 Dim VersionFile As Reflection.FieldInfo = GetType(Global.CSDSRAT.Functions).GetField("RemoteVersionFile", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+                 Dim Original As Object = VersionFile.GetValue(Nothing)
+                 VersionFile.SetValue(Nothing, Server.Prefixes.First() & "version.txt")
+                 Try
+                     ' The same version with a line end is no update.
+                     Served = "2.0" & vbLf
+                     Global.CSDSRAT.Functions.CheckForNewVersion()
+                     Dim Title As String = Nothing
+                     OnDialogs(Sub(Dialog)
+                                   Title = Dialog.Text
+                                   Press("OK")(Dialog)
+                               End Sub)
+                     Served = "10.0"
+                     Global.CSDSRAT.Functions.CheckForNewVersion()
+                     Assert.Equal("New update!", Title)
+                 Finally
+                     VersionFile.SetValue(Nothing, Original)
+                     Server.Stop()
+                 End Try
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub QueryModeSetsTheColumnTitlesAndThePlayerMenu()
         OnUI(Sub()
                  Dim Form As Global.CSDSRAT.Main = MainForm()
