@@ -13,13 +13,6 @@ Imports Newtonsoft.Json.Linq
 Partial Public Class Main
     Inherits System.Windows.Forms.Form
 
-    'Required by the Windows Form Designer
-
-#Disable Warning BC42105 ' Function doesn't return a value on all code paths
-#Disable Warning BC42105 ' Function doesn't return a value on all code paths
-
-#Disable Warning BC42105 ' Function doesn't return a value on all code paths
-
     Private Sub EnableChatReading_Click(sender As Object, e As EventArgs) Handles EnableChatReading.Click
         If MyIP.Text = "" Then
             MsgBox("Please inut a valid IP!", MsgBoxStyle.Exclamation, "Woop!")
