@@ -73,14 +73,14 @@ Public Class AppSettings
                     ' against the old file.
                     IO.File.Delete(Application.StartupPath & "\Servers.xml")
                 Catch ex As Exception
-                    MsgBox("Couldn't delete Servers.xml file." & vbCrLf & vbCrLf & ex.Message, CType(Microsoft.VisualBasic.MsgBoxStyle.Exclamation + Microsoft.VisualBasic.MsgBoxStyle.OkOnly, Microsoft.VisualBasic.MsgBoxStyle), "Error")
+                    MsgBox("Couldn't delete Servers.xml file." & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "Error")
                 End Try
 
                 'Recreate servers file and reload it
                 CreateServersFile()
                 LoadServersFromFile()
             Else
-                MsgBox("Servers.xml file not found in " & Application.StartupPath, CType(Microsoft.VisualBasic.MsgBoxStyle.Exclamation + Microsoft.VisualBasic.MsgBoxStyle.OkOnly, Microsoft.VisualBasic.MsgBoxStyle), "Error")
+                MsgBox("Servers.xml file not found in " & Application.StartupPath, MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "Error")
 
                 'Recreate servers file and reload it
                 CreateServersFile()
@@ -124,7 +124,7 @@ Public Class AppSettings
                 Try
                     IO.File.Delete(Application.StartupPath & "\Schedule.xml")
                 Catch ex As Exception
-                    MsgBox("Couldn't delete Schedule.xml file." & vbCrLf & vbCrLf & ex.Message, CType(Microsoft.VisualBasic.MsgBoxStyle.Exclamation + Microsoft.VisualBasic.MsgBoxStyle.OkOnly, Microsoft.VisualBasic.MsgBoxStyle), "Error")
+                    MsgBox("Couldn't delete Schedule.xml file." & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "Error")
                 End Try
 
                 'Recreate schedule file and reload it
@@ -132,7 +132,7 @@ Public Class AppSettings
                 LoadScheduleTasksFromFile()
             Else
 
-                MsgBox("Schedule.xml file not found in " & Application.StartupPath, CType(Microsoft.VisualBasic.MsgBoxStyle.Exclamation + Microsoft.VisualBasic.MsgBoxStyle.OkOnly, Microsoft.VisualBasic.MsgBoxStyle), "Error")
+                MsgBox("Schedule.xml file not found in " & Application.StartupPath, MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "Error")
 
                 'Recreate schedule file
                 CreateScheduleFile()
@@ -154,14 +154,14 @@ Public Class AppSettings
                 Try
                     IO.File.Delete(Application.StartupPath & "\Settings.xml")
                 Catch ex As Exception
-                    MsgBox("Couldn't delete Settings.xml file." & vbCrLf & vbCrLf & ex.Message, CType(Microsoft.VisualBasic.MsgBoxStyle.Exclamation + Microsoft.VisualBasic.MsgBoxStyle.OkOnly, Microsoft.VisualBasic.MsgBoxStyle), "Error")
+                    MsgBox("Couldn't delete Settings.xml file." & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "Error")
                 End Try
 
                 'Recreate settings file and reload it
                 CreateSettingsFile()
                 LoadSettingsFromFile()
             Else
-                MsgBox("Settings.xml file not found in " & Application.StartupPath, CType(Microsoft.VisualBasic.MsgBoxStyle.Exclamation + Microsoft.VisualBasic.MsgBoxStyle.OkOnly, Microsoft.VisualBasic.MsgBoxStyle), "Error")
+                MsgBox("Settings.xml file not found in " & Application.StartupPath, MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "Error")
 
                 'Recreate settings file
                 CreateSettingsFile()
@@ -171,11 +171,11 @@ Public Class AppSettings
     End Sub
 
     Private Sub PictureBox2_Click(sender As Object, e As EventArgs) Handles PictureBox2.Click
-        MsgBox("This will be the method used to fetch the player list and other useful data from server." & vbCrLf & vbCrLf & "A2S_Player UDP query is the recommended option because it's faster and doesn't requiere any kind of authentication with the server. Can retrieve player's name, score and online time but not the player's IP so country flags will not work." & vbCrLf & vbCrLf & "Rcon ""status"" request is a good option but requieres server authentication. If authentication with server fails, no data will be fetched from the server. Player country flags will work well in this mode.", CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Information, MsgBoxStyle), "Help")
+        MsgBox("This will be the method used to fetch the player list and other useful data from server." & vbCrLf & vbCrLf & "A2S_Player UDP query is the recommended option because it's faster and doesn't requiere any kind of authentication with the server. Can retrieve player's name, score and online time but not the player's IP so country flags will not work." & vbCrLf & vbCrLf & "Rcon ""status"" request is a good option but requieres server authentication. If authentication with server fails, no data will be fetched from the server. Player country flags will work well in this mode.", MsgBoxStyle.OkOnly Or MsgBoxStyle.Information, "Help")
     End Sub
 
     Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBox1.Click
-        MsgBox("This is a dangerous zone, your application settings, server data and scheduled tasks can be deleted without any chance of recovery!", CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, MsgBoxStyle), "¡WARNING!")
+        MsgBox("This is a dangerous zone, your application settings, server data and scheduled tasks can be deleted without any chance of recovery!", MsgBoxStyle.OkOnly Or MsgBoxStyle.Exclamation, "¡WARNING!")
     End Sub
 
     Private Sub SaveSettings_Click(sender As Object, e As EventArgs) Handles SaveSettings.Click
@@ -224,7 +224,7 @@ Public Class AppSettings
             doc.Save(Application.StartupPath & "\Settings.xml")
             LogMessage("Settings saved succesfully", 0)
         Catch ex As Exception
-            MsgBox("Couldn't save data to settings XML file" & vbCrLf & vbCrLf & ex.Message, CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, MsgBoxStyle), "I/O Error")
+            MsgBox("Couldn't save data to settings XML file" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.OkOnly Or MsgBoxStyle.Exclamation, "I/O Error")
         End Try
 
         'Reload settings after saved
@@ -246,7 +246,7 @@ Public Class AppSettings
     ''' </summary>
     Private Sub A2SInfo_CheckedChanged(sender As Object, e As EventArgs) Handles A2SInfo.CheckedChanged
         If A2SInfo.Checked = True Then
-            MsgBox("Valve has not yet implemented the A2S_PLAYER function in Counter-Strike 2. If you select this option, the player names will not be displayed correctly.", CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Information, MsgBoxStyle), "Advice")
+            MsgBox("Valve has not yet implemented the A2S_PLAYER function in Counter-Strike 2. If you select this option, the player names will not be displayed correctly.", MsgBoxStyle.OkOnly Or MsgBoxStyle.Information, "Advice")
         End If
     End Sub
 

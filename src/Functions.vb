@@ -179,8 +179,8 @@ Module Functions
     End Function
 
     ''' <summary>
-    ''' The database is opened on every call. A failed lookup returns "0", which converts to index
-    ''' 0, the same as an unlisted country.
+    ''' The database is opened on every call. A failed lookup returns index 0, the same as an
+    ''' unlisted country.
     ''' </summary>
     Public Function GetCountryByIP(IP As String) As Integer
         'Search the country code and return the index of the matching picture in the 16x16 flags icon list
@@ -194,7 +194,7 @@ Module Functions
                 CountryCode = response.Country.IsoCode
             End Using
         Catch ex As Exception
-            Return "0"
+            Return 0
         End Try
 
         ' Each number is a position in the flags image list, so adding or reordering flags means
