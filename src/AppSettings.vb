@@ -6,33 +6,30 @@ Public Class AppSettings
     Private Sub AppSettings_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
 
-            Dim XMLDoc As XDocument
-
-            XMLDoc = XDocument.Load(Application.StartupPath & "\Settings.xml")
+            Dim XMLDoc As XDocument = XDocument.Load(Application.StartupPath & "\Settings.xml")
 
             'Scheduled tasks auto start
-            If (From node In XMLDoc.Elements("Settings").Elements("AutoStartScheduledTasks")).Value = "True" Then
+            If XMLDoc.Elements("Settings").Elements("AutoStartScheduledTasks").Value = "True" Then
                 AutoStartScheduledTasks.Checked = True
-            ElseIf (From node In XMLDoc.Elements("Settings").Elements("AutoStartScheduledTasks")).Value = "False" Then
+            ElseIf XMLDoc.Elements("Settings").Elements("AutoStartScheduledTasks").Value = "False" Then
                 AutoStartScheduledTasks.Checked = False
             End If
 
             'Server fetching mode
-            If (From node In XMLDoc.Elements("Settings").Elements("ServerQueryMode")).Value = "A2S" Then
+            If XMLDoc.Elements("Settings").Elements("ServerQueryMode").Value = "A2S" Then
                 ' Setting Checked here raises A2SInfo_CheckedChanged, so the A2S notice also pops
                 ' up whenever the dialog opens with A2S saved.
                 A2SInfo.Checked = True
-            ElseIf (From node In XMLDoc.Elements("Settings").Elements("ServerQueryMode")).Value = "Rcon" Then
+            ElseIf XMLDoc.Elements("Settings").Elements("ServerQueryMode").Value = "Rcon" Then
                 RconStatus.Checked = True
             End If
 
             'Steam web API key
-            SteamWebAPIKey.Text = (From node In XMLDoc.Elements("Settings").Elements("SteamWebAPIKey")).Value
+            SteamWebAPIKey.Text = XMLDoc.Elements("Settings").Elements("SteamWebAPIKey").Value
 
         Catch ex As Exception
 
-            Dim questions As DialogResult = MessageBox.Show("Couldn't read XML data from settings file, maybe is corrupted or missing. Delete settings file and create a new one?.", "WTF?", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation)
-            If questions = DialogResult.Yes Then
+            If MessageBox.Show("Couldn't read XML data from settings file, maybe is corrupted or missing. Delete settings file and create a new one?.", "WTF?", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = DialogResult.Yes Then
                 Try
                     ' A failed delete is ignored. File.Delete does not throw for a missing file,
                     ' so CreateSettingsFile always runs next.
@@ -62,8 +59,7 @@ Public Class AppSettings
 
         'This is the most dirty way to do it, but i realy don't know how to do other things
 
-        Dim question As DialogResult = MessageBox.Show("You're about to delete Servers.xml file. Continue?.", "Warning", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
-        If question = DialogResult.Yes Then
+        If MessageBox.Show("You're about to delete Servers.xml file. Continue?.", "Warning", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = DialogResult.Yes Then
 
             ' A missing file is reported but still recreated and reloaded.
             If File.Exists(Application.StartupPath & "\Servers.xml") Then
@@ -93,8 +89,7 @@ Public Class AppSettings
     Private Sub DeleteScheduleFile_Click(sender As Object, e As EventArgs) Handles DeleteScheduleFile.Click
         'This is the most dirty way to do it, but i realy don't know how to do other things
 
-        Dim question As DialogResult = MessageBox.Show("You're about to delete Schedule.xml file. All running tasks will be aborted. Continue?.", "Warning", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
-        If question = DialogResult.Yes Then
+        If MessageBox.Show("You're about to delete Schedule.xml file. All running tasks will be aborted. Continue?.", "Warning", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = DialogResult.Yes Then
 
             'Stop running tasks before resetting the list
             Main.StartStopScheduledTasks.Text = "&Start task(s)"
@@ -145,8 +140,7 @@ Public Class AppSettings
     Private Sub DeleteSettingsFile_Click(sender As Object, e As EventArgs) Handles DeleteSettingsFile.Click
         'This is the most dirty way to do it, but i realy don't know how to do other things
 
-        Dim question As DialogResult = MessageBox.Show("You're about to delete Settings.xml file. Continue?.", "Warning", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
-        If question = DialogResult.Yes Then
+        If MessageBox.Show("You're about to delete Settings.xml file. Continue?.", "Warning", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = DialogResult.Yes Then
 
             ' Only the found branch reloads settings; a missing file is just recreated.
             If File.Exists(Application.StartupPath & "\Settings.xml") Then

@@ -60,11 +60,8 @@ Module Functions
 
         Try
             Dim MyXMLDoc As New XmlDocument
-            Dim NodeList As XmlNodeList
-
             MyXMLDoc.Load(Application.StartupPath & "\Schedule.xml")
-            NodeList = MyXMLDoc.SelectNodes("./Tasks/Task")
-            For Each ScheduledTask As XmlElement In NodeList
+            For Each ScheduledTask As XmlElement In MyXMLDoc.SelectNodes("./Tasks/Task")
                 With Main.ScheduledTasksList.Items.Add(ScheduledTask.SelectSingleNode("Trigger").InnerText)
                     .SubItems.Add(ScheduledTask.SelectSingleNode("Time").InnerText)
                     .SubItems.Add(ScheduledTask.SelectSingleNode("Command").InnerText)
@@ -149,9 +146,7 @@ Module Functions
     ''' </summary>
     Public Function GetInternalIP()
         Try
-            Dim GetIPHost As System.Net.IPHostEntry = System.Net.Dns.GetHostEntry(System.Net.Dns.GetHostName)
-
-            Return GetIPHost.AddressList(1).ToString
+            Return System.Net.Dns.GetHostEntry(System.Net.Dns.GetHostName).AddressList(1).ToString
         Catch ex As Exception
             Return "127.0.0.1"
         End Try
@@ -168,11 +163,7 @@ Module Functions
 
     Public Function TranslateDNStoIP(Host As String) As String
         Try
-            Dim hostEntry As System.Net.IPHostEntry = System.Net.Dns.GetHostEntry(Host)
-            Dim ipAddress As System.Net.IPAddress() = hostEntry.AddressList
-            Dim globalIPv4 = ipAddress(0).ToString
-
-            Return globalIPv4
+            Return System.Net.Dns.GetHostEntry(Host).AddressList(0).ToString
         Catch ex As Exception
             Return "0.0.0.0"
         End Try
@@ -186,12 +177,10 @@ Module Functions
         'Search the country code and return the index of the matching picture in the 16x16 flags icon list
         Dim Result As Integer
         Dim CountryCode As String = ""
-        Dim response As MaxMind.GeoIP2.Responses.CountryResponse
 
         Try
             Using Reader As New MaxMind.GeoIP2.DatabaseReader(Application.StartupPath & "\GeoLite2-Country.mmdb", MaxMind.Db.FileAccessMode.MemoryMapped)
-                response = Reader.Country(IP)
-                CountryCode = response.Country.IsoCode
+                CountryCode = Reader.Country(IP).Country.IsoCode
             End Using
         Catch ex As Exception
             Return 0
@@ -356,12 +345,10 @@ Module Functions
         Main.ServerList.Items.Clear()
 
         Dim MyXMLDoc As New XmlDocument
-        Dim NodeList As XmlNodeList = Nothing
 
         Try
             MyXMLDoc.Load(Application.StartupPath & "\Servers.xml")
-            NodeList = MyXMLDoc.SelectNodes("./Servers/Server")
-            For Each Server As XmlElement In NodeList
+            For Each Server As XmlElement In MyXMLDoc.SelectNodes("./Servers/Server")
                 ' Placeholder text; this method never replaces it.
                 With Main.ServerList.Items.Add("Reading hostname data...")
                     Dim InternetProtocolData As String = Server.SelectSingleNode("IP").InnerText
@@ -380,9 +367,7 @@ Module Functions
                     .SubItems.Add(Server.SelectSingleNode("Password").InnerText)
                 End With
             Next
-            MyXMLDoc = Nothing
         Catch ex As Exception
-            MyXMLDoc = Nothing
             MsgBox("Error loading server list file." & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Error")
             LogMessage("Error loading server list file.", 1)
             ' Skips the success message after a failure.
@@ -421,7 +406,6 @@ Module Functions
         Try
             Dim start As Integer, [end] As Integer
             Dim sLen As Integer = strStart.Length
-            Dim ret As String = String.Empty
 
             start = strSource.IndexOf(strStart, startPos)
             [end] = strSource.IndexOf(strEnd, (start + sLen))
@@ -429,7 +413,7 @@ Module Functions
             If start <> -1 AndAlso [end] <> -1 Then
                 Return strSource.Substring((start + sLen), ([end] - (start + sLen)))
             Else
-                Return ret
+                Return String.Empty
             End If
 
         Catch

@@ -358,12 +358,12 @@ Partial Public Class Main
         Try
             ' The listener is stopped and released. For clientThread only the reference is
             ' cleared. Errors are swallowed so closing always continues.
-            If (Not (Listener) Is Nothing) Then
+            If Listener IsNot Nothing Then
                 Listener.Stop()
                 Listener = Nothing
             End If
 
-            If (Not (clientThread) Is Nothing) Then
+            If clientThread IsNot Nothing Then
                 clientThread = Nothing
             End If
 

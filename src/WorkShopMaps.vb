@@ -24,8 +24,7 @@ Public Class WorkShopMaps
             For Each node As XmlElement In nodelist
                 ' Every Map needs both ID and Name children; if one is missing, the exception
                 ' clears the whole list, not just that entry.
-                Dim root As ListViewItem = MapList.Items.Add(node.SelectSingleNode("ID").InnerText)
-                With root
+                With MapList.Items.Add(node.SelectSingleNode("ID").InnerText)
                     .SubItems.Add(node.SelectSingleNode("Name").InnerText)
                     .ImageIndex = 0
                 End With
