@@ -122,7 +122,7 @@ Partial Class Main
         Me.ColumnHeader14 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
         Me.ColumnHeader3 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
         Me.ColumnHeader4 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
-        Me.TaksListContextMenu = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.TasksListContextMenu = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.ExecuteTaskToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator17 = New System.Windows.Forms.ToolStripSeparator()
         Me.EnableTaskToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -217,7 +217,7 @@ Partial Class Main
         CType(Me.BroadcastMinutes, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.TabPage6.SuspendLayout()
         Me.ScheduledTasksToolStrip.SuspendLayout()
-        Me.TaksListContextMenu.SuspendLayout()
+        Me.TasksListContextMenu.SuspendLayout()
         Me.TabPage2.SuspendLayout()
         Me.GroupBox18.SuspendLayout()
         Me.GroupBox3.SuspendLayout()
@@ -1221,7 +1221,7 @@ Partial Class Main
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.ScheduledTasksList.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader7, Me.ColumnHeader8, Me.ColumnHeader14, Me.ColumnHeader3, Me.ColumnHeader4})
-        Me.ScheduledTasksList.ContextMenuStrip = Me.TaksListContextMenu
+        Me.ScheduledTasksList.ContextMenuStrip = Me.TasksListContextMenu
         Me.ScheduledTasksList.ForeColor = System.Drawing.Color.Black
         Me.ScheduledTasksList.FullRowSelect = True
         Me.ScheduledTasksList.GridLines = True
@@ -1261,11 +1261,11 @@ Partial Class Main
         Me.ColumnHeader4.Text = "RCON Password"
         Me.ColumnHeader4.Width = 130
         '
-        'TaksListContextMenu
+        'TasksListContextMenu
         '
-        Me.TaksListContextMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ExecuteTaskToolStripMenuItem, Me.ToolStripSeparator17, Me.EnableTaskToolStripMenuItem, Me.DisableTaskToolStripMenuItem, Me.ToolStripSeparator16, Me.DeleteTaskToolStripMenuItem})
-        Me.TaksListContextMenu.Name = "TaksListContextMenu"
-        Me.TaksListContextMenu.Size = New System.Drawing.Size(137, 104)
+        Me.TasksListContextMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ExecuteTaskToolStripMenuItem, Me.ToolStripSeparator17, Me.EnableTaskToolStripMenuItem, Me.DisableTaskToolStripMenuItem, Me.ToolStripSeparator16, Me.DeleteTaskToolStripMenuItem})
+        Me.TasksListContextMenu.Name = "TasksListContextMenu"
+        Me.TasksListContextMenu.Size = New System.Drawing.Size(137, 104)
         '
         'ExecuteTaskToolStripMenuItem
         '
@@ -1920,7 +1920,7 @@ Partial Class Main
         Me.TabPage6.PerformLayout()
         Me.ScheduledTasksToolStrip.ResumeLayout(False)
         Me.ScheduledTasksToolStrip.PerformLayout()
-        Me.TaksListContextMenu.ResumeLayout(False)
+        Me.TasksListContextMenu.ResumeLayout(False)
         Me.TabPage2.ResumeLayout(False)
         Me.GroupBox18.ResumeLayout(False)
         Me.GroupBox3.ResumeLayout(False)

@@ -124,9 +124,10 @@ Partial Public Class Main
         BackgroundWorker1.RunWorkerAsync()
         ' The server list refreshes every 10000 ms, which is 10 seconds.
         ServerListDataUpdater.Interval = 10000
-        ' Run takes no arguments, and VB's relaxed delegate conversion lets it handle Tick. If the
-        ' worker is still busy when a tick arrives, that tick is dropped rather than queued.
-        AddHandler ServerListDataUpdater.Tick, AddressOf Run
+        ' ServerListDataUpdaterTick takes no arguments, and VB's relaxed delegate conversion lets it
+        ' handle Tick. If the worker is still busy when a tick arrives, that tick is dropped rather
+        ' than queued.
+        AddHandler ServerListDataUpdater.Tick, AddressOf ServerListDataUpdaterTick
         ServerListDataUpdater.Start()
         ' The handler is attached once here. The timer itself only starts when BroadcastCheckBox
         ' is checked.
@@ -135,7 +136,7 @@ Partial Public Class Main
     End Sub
 
 
-    Private Sub Run()
+    Private Sub ServerListDataUpdaterTick()
 
         If BackgroundWorker1.IsBusy <> True Then
             BackgroundWorker1.RunWorkerAsync()

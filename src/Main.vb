@@ -62,7 +62,7 @@ Partial Public Class Main
     Friend WithEvents ToolStripSeparator6 As ToolStripSeparator
     Friend WithEvents MutePlayer As ToolStripMenuItem
     Friend WithEvents UnmutePlayer As ToolStripMenuItem
-    Friend WithEvents TaksListContextMenu As ContextMenuStrip
+    Friend WithEvents TasksListContextMenu As ContextMenuStrip
     Friend WithEvents ExecuteTaskToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ToolStripSeparator17 As ToolStripSeparator
     Friend WithEvents EnableTaskToolStripMenuItem As ToolStripMenuItem

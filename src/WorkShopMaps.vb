@@ -103,13 +103,13 @@ Public Class WorkShopMaps
 
                 ' The matching server must already have a WSMaps element; otherwise AppendChild on
                 ' Nothing throws and the error box blames the API.
-                Dim nodeList As XmlNode = doc.SelectSingleNode("//Servers/Server[IP = '" & IP & "'][Port = '" & Port & "']/WSMaps")
+                Dim WSMapsNode As XmlNode = doc.SelectSingleNode("//Servers/Server[IP = '" & IP & "'][Port = '" & Port & "']/WSMaps")
 
-                Dim newKey As XmlNode = doc.CreateNode(XmlNodeType.Element, "Map", Nothing)
-                newKey.AppendChild(newIDElem)
-                newKey.AppendChild(newNameElem)
+                Dim newMapElem As XmlNode = doc.CreateNode(XmlNodeType.Element, "Map", Nothing)
+                newMapElem.AppendChild(newIDElem)
+                newMapElem.AppendChild(newNameElem)
 
-                nodeList.AppendChild(newKey)
+                WSMapsNode.AppendChild(newMapElem)
 
                 doc.Save(Application.StartupPath & "\Servers.xml")
 
@@ -144,13 +144,13 @@ Public Class WorkShopMaps
             Dim newNameElem As XmlNode = doc.CreateElement("Name")
             newNameElem.InnerText = MapName
 
-            Dim nodeList As XmlNode = doc.SelectSingleNode("//Servers/Server[IP = '" & IP & "'][Port = '" & Port & "']/WSMaps")
+            Dim WSMapsNode As XmlNode = doc.SelectSingleNode("//Servers/Server[IP = '" & IP & "'][Port = '" & Port & "']/WSMaps")
 
-            Dim newKey As XmlNode = doc.CreateNode(XmlNodeType.Element, "Map", Nothing)
-            newKey.AppendChild(newIDElem)
-            newKey.AppendChild(newNameElem)
+            Dim newMapElem As XmlNode = doc.CreateNode(XmlNodeType.Element, "Map", Nothing)
+            newMapElem.AppendChild(newIDElem)
+            newMapElem.AppendChild(newNameElem)
 
-            nodeList.AppendChild(newKey)
+            WSMapsNode.AppendChild(newMapElem)
 
             doc.Save(Application.StartupPath & "\Servers.xml")
 
